@@ -66,6 +66,10 @@ EventHandler:
 
     End Sub
 
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        CAD_GetLayers()
+    End Sub
+
     ''' <summary>
     ''' Imports a coordinate file in two passes: the first counts points for the report and for
     ''' sizing the grid, then the matching ok routine reads the file again into DataGridView1.
