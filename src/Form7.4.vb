@@ -193,6 +193,35 @@ Partial Public Class Form7
         End With
     End Sub
 
+    ''' <summary>
+    ''' Sets the state that PrintPage reads, so that every print starts on page one at the first row.
+    ''' </summary>
+    Private Sub PrintDocument1_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+        oStringFormat = New StringFormat
+        oStringFormat.LineAlignment = StringAlignment.Center
+        oStringFormat.Trimming = StringTrimming.EllipsisCharacter
+        oStringFormatComboBox = New StringFormat
+        oStringFormatComboBox.LineAlignment = StringAlignment.Center
+        oStringFormatComboBox.FormatFlags = StringFormatFlags.NoWrap
+        oStringFormatComboBox.Trimming = StringTrimming.EllipsisCharacter
+        oButton = New Button
+        oCheckbox = New CheckBox
+        oComboBox = New ComboBox
+        nTotalWidth = 0
+        For Each oColumn As DataGridViewColumn In DataGridView2.Columns
+            nTotalWidth += oColumn.Width
+        Next
+        nPageNo = 1
+        nRowPos = 0
+        NewPage = True
+        Header = "SymeNia"
+        Header2 = "Επίπεδα του σχεδίου AutoCAD"
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        PrintPreviewDialog1.ShowDialog()
+    End Sub
+
     Public Sub DrawFooter(ByVal e As System.Drawing.Printing.PrintPageEventArgs, ByVal RowsPerPage As Integer)
         Dim sPageNo As String = nPageNo.ToString() + " από " 'text to show the page being printed
 
