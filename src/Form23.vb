@@ -11,6 +11,7 @@ Public Class Form23
     Private Sub cl_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles cl.CellFormatting
         With cl.Rows(e.RowIndex)
             e.CellStyle.BackColor = Color.FromArgb(.Cells(0).Value, .Cells(1).Value, .Cells(2).Value)
+            e.CellStyle.SelectionBackColor = e.CellStyle.BackColor
         End With
     End Sub
 

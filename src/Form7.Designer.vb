@@ -542,6 +542,7 @@ Partial Class Form7
         '
         'PrintPreviewDialog1
         '
+        Me.PrintPreviewDialog1.ClientSize = New System.Drawing.Size(600, 800)
         Me.PrintPreviewDialog1.Document = Me.PrintDocument1
         Me.PrintPreviewDialog1.Name = "PrintPreviewDialog1"
         '
