@@ -1,16 +1,10 @@
 Public Class DrawTests
-    Private Shared Function Draw(ByVal form As Form7) As String
-        Ui.Answer(DialogResult.OK)
-        form.Button3.PerformClick()
-        Return Ui.Said.Last()
-    End Function
-
     <Fact>
     Public Sub Button3_draws_the_ticked_points_with_names_and_heights()
         Dim form As Form7 = Ui.Start()
         form.DataGridView1.Rows.Add(True, "P1", "100.5", "200", "12.25")
         form.DataGridView1.Rows.Add(True, "P2", "110", "210", "13")
-        Assert.Equal("2 σημεία σχεδιάστηκαν στο AutoCAD.", Draw(form))
+        Assert.Equal("2 σημεία σχεδιάστηκαν στο AutoCAD.", Ui.Draw(form))
         Assert.Equal(32, Drawing.Variables("PDMODE"))
         Assert.Equal(0.24, Drawing.Variables("PDSIZE"))
         Assert.Equal(6, Drawing.ModelSpace.Count)
@@ -36,7 +30,7 @@ Public Class DrawTests
         form.RadioButton14.Checked = True
         form.DataGridView1.Rows.Add(True, "P1", "100", "200", "12.5")
         form.DataGridView1.Rows.Add(True, "P2", "110", "210")
-        Draw(form)
+        Ui.Draw(form)
         Assert.Equal({100, 200, 12.5}, Drawing.ModelSpace(0).Position)
         Assert.Equal(0, Drawing.ModelSpace(1).Position(2))
         Assert.Equal("12.500", Drawing.ModelSpace(2).Text)
@@ -50,10 +44,10 @@ Public Class DrawTests
         Dim form As Form7 = Ui.Start()
         form.DataGridView1.Rows.Add(True, "P1", "100", "200", "1")
         form.ComboBox2.Text = "1000"
-        Draw(form)
+        Ui.Draw(form)
         Assert.Equal({1.2, 2.0, 100.6}, {Drawing.Variables("PDSIZE"), Drawing.ModelSpace(1).Height, Drawing.ModelSpace(1).Position(0)})
         form.ComboBox2.Text = "300"
-        Draw(form)
+        Ui.Draw(form)
         Assert.Equal({0.2, 0.4}, {Drawing.Variables("PDSIZE"), Drawing.ModelSpace(4).Height})
         form.Close()
     End Sub
@@ -64,7 +58,7 @@ Public Class DrawTests
         form.DataGridView1.Rows.Add(True, "P1", "", "200", "1")
         form.DataGridView1.Rows.Add(False, "P2", "110", "210", "2")
         form.DataGridView1.Rows.Add(True, "P3", "120", "220", "3")
-        Assert.Equal("2 σημεία σχεδιάστηκαν στο AutoCAD.", Draw(form))
+        Assert.Equal("2 σημεία σχεδιάστηκαν στο AutoCAD.", Ui.Draw(form))
         Assert.Equal({"P3"}, Drawing.ModelSpace.Where(Function(item) item.Height = 0.4).Select(Function(item) item.Text))
         Assert.Equal(1, form.ProgressBar1.Value)
         form.Close()

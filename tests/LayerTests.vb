@@ -3,8 +3,7 @@ Public Class LayerTests
     Public Sub The_layer_button_lists_the_drawing_layers_with_those_a_draw_created()
         Dim form As Form7 = Ui.Start()
         form.DataGridView1.Rows.Add(True, "P1", "100", "200", "1")
-        Ui.Answer(DialogResult.OK)
-        form.Button3.PerformClick()
+        Ui.Draw(form)
         form.Button1.PerformClick()
         Dim layers As String() = {"0", "Σημεία Αποτύπωσης", "Όνομα Σημείων Αποτύπωσης", "Υψόμετρα Σημείων Αποτύπωσης"}
         Assert.Equal(layers, Enumerable.Range(0, 4).Select(Function(i) CStr(form.DataGridView2(0, i).Value)))
@@ -24,8 +23,7 @@ Public Class LayerTests
         Assert.Equal({"", "", ""}, {form.TextBox1.Text, form.TextBox2.Text, form.TextBox3.Text})
         form.TextBox1.Text = "Στάσεις"
         form.DataGridView1.Rows.Add(True, "P1", "100", "200", "1")
-        Ui.Answer(DialogResult.OK)
-        form.Button3.PerformClick()
+        Ui.Draw(form)
         Assert.Equal({"Στάσεις", "0", "0"}, Drawing.ModelSpace.Select(Function(item) item.Layer))
         form.Button1.PerformClick()
         Assert.Contains("Στάσεις", form.ComboBox1.Items.Cast(Of String))

@@ -29,6 +29,15 @@ Module Ui
     End Function
 
     ''' <summary>
+    ''' Clicks Button3, answers its report and returns the report's text.
+    ''' </summary>
+    Function Draw(ByVal form As Form7) As String
+        Answer(DialogResult.OK)
+        form.Button3.PerformClick()
+        Return Said.Last()
+    End Function
+
+    ''' <summary>
     ''' Answers the next modal windows in turn from a timer: a message box with the button of the
     ''' DialogResult given, a file dialog with the path given (Nothing cancels it).
     ''' </summary>
