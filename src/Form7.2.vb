@@ -151,9 +151,6 @@ Partial Public Class Form7
         'Σχεδίαση σημείων αποτύπωσης
         For Each Row As DataGridViewRow In DataGridView1.Rows
             If Row.Cells(0).Value = True Then
-                ' Dm2 counts every ticked row, including rows skipped for a blank X, and that
-                ' count is what the final message reports.
-                Dm2 = Dm2 + 1
                 ' Rows with a blank X are skipped. X and Y must otherwise convert to Double, or
                 ' CDbl throws.
                 If Row.Cells(2).Value <> "" Then
@@ -221,6 +218,7 @@ Partial Public Class Form7
                             End If
                         End If
                         ProgressBar1.Value += 1
+                        Dm2 = Dm2 + 1 'the drawn points, which the final message reports
                     ElseIf RadioButton14.Checked Then
                         '
                         'Άν δεν έχουμε υψόμετρο το αντικαθιστούμε με το αριθμό 0,0
@@ -288,6 +286,7 @@ Partial Public Class Form7
                             End If
                         End If
                         ProgressBar1.Value += 1
+                        Dm2 = Dm2 + 1 'the drawn points, which the final message reports
                     End If
                 End If
             End If

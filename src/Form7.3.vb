@@ -96,6 +96,7 @@ EventHandler:
             If sss <> "" Then
                 count = 0
                 totalcount = 0
+                counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
@@ -120,17 +121,18 @@ EventHandler:
 
                         For Each fieldData In row
                             count += 1
-                            ' The "/" operator yields a Double, and assigning it to an Integer
-                            ' rounds to the nearest whole number, so 12 fields give 3 points.
+                            ' Math.Ceiling rounds up, so a last point with missing fields still
+                            ' counts and gets its row in ok(): 12 fields give 3 points, 10 give 3.
                             ' Fields are counted over the whole file, not per line.
-                            totalcount = count / 4
+                            totalcount = Math.Ceiling(count / 4)
                         Next
                         ' counter is a form field that ok() later uses to size the grid. It
-                        ' changes only when a line is read.
+                        ' starts at 0 for each file and changes when a line is read.
                         counter = totalcount
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                     End Try
                 End While
+                MyReader.Close()
 
                 MsgBox("Eισήχθησαν " & counter & " σημεία.", 64, "Raport")
             End If
@@ -157,6 +159,7 @@ EventHandler:
             If sss <> "" Then
                 count = 0
                 totalcount = 0
+                counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
@@ -178,16 +181,17 @@ EventHandler:
                         For Each fieldData In row
                             count += 1
                             ' Every third field completes a point, counted across lines. 7 fields
-                            ' give 2 points, and the leftover field adds nothing.
+                            ' give 2 points, and the leftover field starts a third.
                             If count = 3 Then
                                 count = 0
                                 totalcount += 1
                             End If
                         Next
-                        counter = totalcount
+                        counter = totalcount + If(count > 0, 1, 0)
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                     End Try
                 End While
+                MyReader.Close()
 
                 MsgBox("Eισήχθησαν " & counter & " σημεία.", 64, "Raport")
             End If
@@ -212,6 +216,7 @@ EventHandler:
             If sss <> "" Then
                 count = 0
                 totalcount = 0
+                counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
@@ -237,10 +242,11 @@ EventHandler:
                                 totalcount += 1
                             End If
                         Next
-                        counter = totalcount
+                        counter = totalcount + If(count > 0, 1, 0)
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                     End Try
                 End While
+                MyReader.Close()
 
                 MsgBox("Eισήχθησαν " & counter & " σημεία.", 64, "Raport")
             End If
@@ -265,6 +271,7 @@ EventHandler:
             If sss <> "" Then
                 count = 0
                 totalcount = 0
+                counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
@@ -290,10 +297,11 @@ EventHandler:
                                 totalcount += 1
                             End If
                         Next
-                        counter = totalcount
+                        counter = totalcount + If(count > 0, 1, 0)
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                     End Try
                 End While
+                MyReader.Close()
 
                 MsgBox("Eισήχθησαν " & counter & " σημεία.", 48, "Raport")
             End If
@@ -358,7 +366,7 @@ EventHandler:
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                 End Try
             End While
-
+            MyReader.Close()
 
         End If
     End Sub
@@ -412,7 +420,7 @@ EventHandler:
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                 End Try
             End While
-
+            MyReader.Close()
 
         End If
     End Sub
@@ -466,7 +474,7 @@ EventHandler:
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                 End Try
             End While
-
+            MyReader.Close()
 
         End If
     End Sub
@@ -522,7 +530,7 @@ EventHandler:
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
                 End Try
             End While
-
+            MyReader.Close()
 
         End If
     End Sub
@@ -533,7 +541,7 @@ EventHandler:
     ''' </summary>
     Sub POINTSTYLE()
 
-        Dim AcApp
+        Dim AcApp = StartAutoCADSession().ActiveDocument
         If RadioButton1.Checked = True Then
             AcApp.SetVariable("PDMODE", 0)
         ElseIf RadioButton2.Checked = True Then
@@ -551,7 +559,7 @@ EventHandler:
         ElseIf RadioButton8.Checked = True Then
             AcApp.SetVariable("PDMODE", 67)
         ElseIf RadioButton9.Checked = True Then
-            AcApp.SetVariable("PDMODE", 68)
+            AcApp.SetVariable("PDMODE", 96)
         ElseIf RadioButton10.Checked = True Then
             AcApp.SetVariable("PDMODE", 98)
         ElseIf RadioButton11.Checked = True Then

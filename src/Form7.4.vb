@@ -54,8 +54,12 @@ Partial Public Class Form7
             nTopOffset = e.MarginBounds.Top 'sets the top offset
             nLeftOffset = e.MarginBounds.Left 'sets the left offset
             ' The static lists keep the lefts, widths and types between PrintPage calls, so the
-            ' layout is built only on page one and every later page reuses it.
+            ' layout is built only on page one and every later page reuses it. Page one clears
+            ' them first, so each print lays the columns out for its own paper and margins.
             If nPageNo = 1 Then 'determines if the first page is being printed
+                oColumnLefts.Clear()
+                oColumnWidths.Clear()
+                oColumnTypes.Clear()
                 'this only gets performed for the first page to work out the columns to be printed
                 For Each oColumn In .Columns 'loops thru the columsn
                     'workout the width for each column based on how much space it will take up on the paper compared to the amount of space available 
@@ -134,13 +138,14 @@ Partial Public Class Form7
                         Else
 
                             If oColumnTypes(nCurCell) Is GetType(DataGridViewButtonColumn) Then 'for button columns
-                                oButton.Text = oCell.Value.ToString()
+                                oButton.Text = sText
                                 ' One shared button is resized for each cell and rendered to a
                                 ' bitmap instead of being placed on the page.
                                 oButton.Size = New Size(oColumnWidths(nCurCell), nCellHeight)
                                 oBitmap = New Bitmap(oButton.Width, oButton.Height)
                                 oButton.DrawToBitmap(oBitmap, New Rectangle(0, 0, oBitmap.Width, oBitmap.Height))
                                 e.Graphics.DrawImage(oBitmap, New Point(oColumnLefts(nCurCell), nTopOffset))
+                                oBitmap.Dispose()
 
                             Else
                                 If oColumnTypes(nCurCell) Is GetType(DataGridViewCheckBoxColumn) Then 'for checkbox types
@@ -154,6 +159,8 @@ Partial Public Class Form7
                                     g.FillRectangle(Brushes.White, New Rectangle(0, 0, oCheckBoxBitmap.Width, oCheckBoxBitmap.Height)) 'Fills the background
                                     oCheckbox.DrawToBitmap(oCheckBoxBitmap, New Rectangle((oCheckBoxBitmap.Width - oCheckbox.Width) / 2, (oCheckBoxBitmap.Height - oCheckbox.Height) / 2, oCheckbox.Width, oCheckbox.Height)) 'draws the checkbox
                                     e.Graphics.DrawImage(oCheckBoxBitmap, New Point(oColumnLefts(nCurCell), nTopOffset)) 'adds it to the page
+                                    g.Dispose()
+                                    oCheckBoxBitmap.Dispose()
 
                                 Else
 
@@ -162,14 +169,15 @@ Partial Public Class Form7
                                         oComboBoxBitmap = New Bitmap(oComboBox.Width, oComboBox.Height)
                                         oComboBox.DrawToBitmap(oComboBoxBitmap, New Rectangle(0, 0, oComboBoxBitmap.Width, oComboBoxBitmap.Height))
                                         e.Graphics.DrawImage(oComboBoxBitmap, New Point(oColumnLefts(nCurCell), nTopOffset))
+                                        oComboBoxBitmap.Dispose()
                                         ' The text is inset 1 unit at the left and made 16 units
                                         ' narrower, so it keeps clear of the right end of the
                                         ' drawn combo image.
-                                        e.Graphics.DrawString(oCell.Value.ToString(), oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(CInt(oColumnLefts(nCurCell)) + 1, nTopOffset, CInt(oColumnWidths(nCurCell)) - 16, nCellHeight), oStringFormatComboBox)
+                                        e.Graphics.DrawString(sText, oCell.InheritedStyle.Font, New SolidBrush(oCell.InheritedStyle.ForeColor), New RectangleF(CInt(oColumnLefts(nCurCell)) + 1, nTopOffset, CInt(oColumnWidths(nCurCell)) - 16, nCellHeight), oStringFormatComboBox)
                                     Else
                                         If (oColumnTypes(nCurCell) Is GetType(DataGridViewImageColumn)) Then 'for the image cell types
                                             orec = New Rectangle(oColumnLefts(nCurCell), nTopOffset, oColumnWidths(nCurCell), nCellHeight)
-                                            oImageSize = DirectCast(oCell.Value, Drawing.Image).Size
+                                            If oCell.Value IsNot Nothing Then oImageSize = DirectCast(oCell.Value, Drawing.Image).Size
                                         End If
                                     End If
                                 End If
@@ -186,9 +194,9 @@ Partial Public Class Form7
                 nRowPos += 1
                 nRowsPerPage += 1 'increases the rows printed per page total
             Loop
-            ' On the last page 50 is passed. When the whole print fits on page one, the page total
-            ' is Rows.Count ÷ 50 rounded up.
-            DrawFooter(e, 50) 'draws the footer
+            ' On the last page Rows.Count is passed, so when the whole print fits on page one the
+            ' page total is 1.
+            DrawFooter(e, .Rows.Count) 'draws the footer
             e.HasMorePages = False
         End With
     End Sub
@@ -261,7 +269,7 @@ Partial Public Class Form7
     End Sub
 
     Private Sub Button6_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.MouseHover
-        Dim msg As New ToolTip
+        Static msg As New ToolTip
         msg.SetToolTip(Button6, "Διαγραφή Σημείων")
     End Sub
 

@@ -53,14 +53,23 @@ Public Class DrawTests
     End Sub
 
     <Fact>
-    Public Sub A_ticked_row_with_a_blank_X_is_counted_but_not_drawn_and_an_unticked_row_is_skipped()
+    Public Sub A_ticked_row_with_a_blank_X_and_an_unticked_row_are_neither_drawn_nor_counted()
         Dim form As Form7 = Ui.Start()
         form.DataGridView1.Rows.Add(True, "P1", "", "200", "1")
         form.DataGridView1.Rows.Add(False, "P2", "110", "210", "2")
         form.DataGridView1.Rows.Add(True, "P3", "120", "220", "3")
-        Assert.Equal("2 σημεία σχεδιάστηκαν στο AutoCAD.", Ui.Draw(form))
+        Assert.Equal("1 σημεία σχεδιάστηκαν στο AutoCAD.", Ui.Draw(form))
         Assert.Equal({"P3"}, Drawing.ModelSpace.Where(Function(item) item.Height = 0.4).Select(Function(item) item.Text))
         Assert.Equal(1, form.ProgressBar1.Value)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub POINTSTYLE_sets_the_checked_style_in_the_drawing()
+        Dim form As Form7 = Ui.Start()
+        form.RadioButton9.Checked = True
+        form.POINTSTYLE()
+        Assert.Equal(96, Drawing.Variables("PDMODE"))
         form.Close()
     End Sub
 End Class

@@ -51,6 +51,16 @@ Public Class ImportTests
     End Sub
 
     <Fact>
+    Public Sub A_last_point_with_missing_fields_still_gets_its_row()
+        Dim form As Form7 = Ui.Start()
+        Assert.Equal("Eισήχθησαν 3 σημεία.", Import(form, "PointID,X,Y,Z", "P1,1,2,3" & vbLf & "P2,4,5,6" & vbLf & "P3,7" & vbLf))
+        Assert.Equal({"P3", "7", Nothing, Nothing}, Row(form, 2))
+        Assert.Equal("Eισήχθησαν 2 σημεία.", Import(form, "PointID,X,Y", "P4,8,9" & vbLf & "P5" & vbLf))
+        Assert.Equal({"P5", Nothing, Nothing, Nothing}, Row(form, 4))
+        form.Close()
+    End Sub
+
+    <Fact>
     Public Sub The_checked_delimiter_splits_the_lines()
         Dim form As Form7 = Ui.Start()
         form.RadioButton17.Checked = True

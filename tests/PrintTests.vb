@@ -37,4 +37,30 @@ Public Class PrintTests
         Assert.Equal(pages, Print(form))
         form.Close()
     End Sub
+
+    <Fact>
+    Public Sub A_print_after_the_margins_changed_lays_the_columns_out_anew()
+        Dim form As Form7 = Ui.Start()
+        form.Button1.PerformClick()
+        Print(form)
+        form.PrintDocument1.DefaultPageSettings.Margins = New Margins(50, 50, 50, 50)
+        Dim pages As Byte()() = Print(form)
+        form.Close()
+        form = Ui.Start()
+        form.Button1.PerformClick()
+        form.PrintDocument1.DefaultPageSettings.Margins = New Margins(50, 50, 50, 50)
+        Assert.Equal(Print(form), pages)
+        form.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Blank_button_combo_and_image_cells_print()
+        Dim form As Form7 = Ui.Start()
+        form.DataGridView2.Columns.Add(New DataGridViewButtonColumn With {.DefaultCellStyle = form.Column6.DefaultCellStyle})
+        form.DataGridView2.Columns.Add(New DataGridViewComboBoxColumn With {.DefaultCellStyle = form.Column6.DefaultCellStyle})
+        form.DataGridView2.Columns.Add(New DataGridViewImageColumn With {.DefaultCellStyle = form.Column6.DefaultCellStyle})
+        form.Button1.PerformClick()
+        Assert.Single(Print(form))
+        form.Close()
+    End Sub
 End Class
