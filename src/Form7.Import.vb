@@ -7,16 +7,15 @@ Partial Public Class Form7
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Path of the last chosen file, shared by the counting pass and the ok routines that read it
-    ''' again.
+    ''' Path of the last chosen file, shared by the counting pass and the Fill routines that read
+    ''' it again.
     ''' </summary>
-    Dim sss As String
+    Dim filePath As String
     ''' <summary>
-    ''' Point count from the last counting pass. ok, ok1, ok2 and ok3 add this many rows to
-    ''' DataGridView1.
+    ''' Point count from the last counting pass. FillPointIdXYZ, FillPointIdXY, FillXY and FillXYZ
+    ''' add this many rows to DataGridView1.
     ''' </summary>
     Dim counter As Integer
-    Dim d As ArrayList
 
     Friend WithEvents DataGridView1 As System.Windows.Forms.DataGridView
     Friend WithEvents ComboBox3 As System.Windows.Forms.ComboBox
@@ -72,7 +71,7 @@ EventHandler:
 
     ''' <summary>
     ''' Imports a coordinate file in two passes: the first counts points for the report and for
-    ''' sizing the grid, then the matching ok routine reads the file again into DataGridView1.
+    ''' sizing the grid, then the matching Fill routine reads the file again into DataGridView1.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
         ' Each format text selects one counting rule and its fill routine. The text must match the
@@ -92,15 +91,15 @@ EventHandler:
             ' A cancelled dialog leaves FileName empty, which skips both the count and the
             ' message.
             fd.ShowDialog()
-            sss = fd.FileName
-            If sss <> "" Then
+            filePath = fd.FileName
+            If filePath <> "" Then
                 count = 0
                 totalcount = 0
                 counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
-                MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+                MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
                 ' Both passes check the same separator buttons, so the count and the fill split
                 ' lines the same way. When none is checked, no delimiter is set.
                 If RadioButton15.Checked Then
@@ -122,11 +121,11 @@ EventHandler:
                         For Each fieldData In row
                             count += 1
                             ' Math.Ceiling rounds up, so a last point with missing fields still
-                            ' counts and gets its row in ok(): 12 fields give 3 points, 10 give 3.
+                            ' counts and gets its row in FillPointIdXYZ: 12 or 10 fields give 3 points.
                             ' Fields are counted over the whole file, not per line.
                             totalcount = Math.Ceiling(count / 4)
                         Next
-                        ' counter is a form field that ok() later uses to size the grid. It
+                        ' counter is a form field that FillPointIdXYZ uses to size the grid. It
                         ' starts at 0 for each file and changes when a line is read.
                         counter = totalcount
                     Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
@@ -134,12 +133,12 @@ EventHandler:
                 End While
                 MyReader.Close()
 
-                MsgBox("Eισήχθησαν " & counter & " σημεία.", 64, "Raport")
+                MsgBox("Eισήχθησαν " & counter & " σημεία.", MsgBoxStyle.Information, "Raport")
             End If
 
             ' This call sits outside the file check, so it also runs after a cancelled dialog.
-            ' ok() tests sss itself and does nothing in that case.
-            ok()
+            ' FillPointIdXYZ tests filePath itself and does nothing in that case.
+            FillPointIdXYZ()
 
         End If
         If ComboBox3.Text = "PointID,X,Y" Then
@@ -155,15 +154,15 @@ EventHandler:
             fd.RestoreDirectory = True
 
             fd.ShowDialog()
-            sss = fd.FileName
-            If sss <> "" Then
+            filePath = fd.FileName
+            If filePath <> "" Then
                 count = 0
                 totalcount = 0
                 counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
-                MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+                MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
                 If RadioButton15.Checked Then
                     MyReader.Delimiters = New String() {","}
                 ElseIf RadioButton17.Checked Then
@@ -193,10 +192,10 @@ EventHandler:
                 End While
                 MyReader.Close()
 
-                MsgBox("Eισήχθησαν " & counter & " σημεία.", 64, "Raport")
+                MsgBox("Eισήχθησαν " & counter & " σημεία.", MsgBoxStyle.Information, "Raport")
             End If
 
-            ok1()
+            FillPointIdXY()
 
         End If
         If ComboBox3.Text = "X,Y" Then
@@ -212,15 +211,15 @@ EventHandler:
             fd.RestoreDirectory = True
 
             fd.ShowDialog()
-            sss = fd.FileName
-            If sss <> "" Then
+            filePath = fd.FileName
+            If filePath <> "" Then
                 count = 0
                 totalcount = 0
                 counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
-                MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+                MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
                 If RadioButton15.Checked Then
                     MyReader.Delimiters = New String() {","}
                 ElseIf RadioButton17.Checked Then
@@ -248,10 +247,10 @@ EventHandler:
                 End While
                 MyReader.Close()
 
-                MsgBox("Eισήχθησαν " & counter & " σημεία.", 64, "Raport")
+                MsgBox("Eισήχθησαν " & counter & " σημεία.", MsgBoxStyle.Information, "Raport")
             End If
 
-            ok2()
+            FillXY()
 
         End If
         If ComboBox3.Text = "X,Y,Z" Then
@@ -267,15 +266,15 @@ EventHandler:
             fd.RestoreDirectory = True
 
             fd.ShowDialog()
-            sss = fd.FileName
-            If sss <> "" Then
+            filePath = fd.FileName
+            If filePath <> "" Then
                 count = 0
                 totalcount = 0
                 counter = 0
 
 
                 Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
-                MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+                MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
                 If RadioButton15.Checked Then
                     MyReader.Delimiters = New String() {","}
                 ElseIf RadioButton17.Checked Then
@@ -303,20 +302,20 @@ EventHandler:
                 End While
                 MyReader.Close()
 
-                MsgBox("Eισήχθησαν " & counter & " σημεία.", 48, "Raport")
+                MsgBox("Eισήχθησαν " & counter & " σημεία.", MsgBoxStyle.Exclamation, "Raport")
             End If
 
-            ok3()
+            FillXYZ()
 
         End If
         ' An empty text or the placeholder item only prompts for a format, and no file is opened.
         If ComboBox3.Text = "" Or ComboBox3.Text = "--Μορφή Αρχείου--" Then
-            MsgBox("Παρακαλώ επιλέξτε τη μορφή του αρχείου που θα εισάγετε." & vbCrLf, 48, "Raport")
+            MsgBox("Παρακαλώ επιλέξτε τη μορφή του αρχείου που θα εισάγετε." & vbCrLf, MsgBoxStyle.Exclamation, "Raport")
 
         End If
     End Sub
 
-    Sub ok()
+    Sub FillPointIdXYZ()
 
         Dim count As Integer
         Dim totalcount As Integer
@@ -324,13 +323,13 @@ EventHandler:
         count = 1
         ' Writing starts at the current row count, so new points go below existing ones. With 5
         ' rows and 3 points read, rows 5, 6 and 7 are filled.
-        totalcount = 0 + DataGridView1.RowCount
-        If sss <> "" Then
+        totalcount = DataGridView1.RowCount
+        If filePath <> "" Then
             Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
             Dim row As String()
             Dim fieldData As String
 
-            MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+            MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
             If RadioButton15.Checked Then
                 MyReader.Delimiters = New String() {","}
             ElseIf RadioButton17.Checked Then
@@ -374,7 +373,7 @@ EventHandler:
     ''' <summary>
     ''' Fills PointID, X, Y from the last chosen file, three fields per grid row.
     ''' </summary>
-    Sub ok1()
+    Sub FillPointIdXY()
 
         Dim count As Integer
 
@@ -382,14 +381,14 @@ EventHandler:
 
         count = 1
 
-        totalcount = 0 + DataGridView1.RowCount
+        totalcount = DataGridView1.RowCount
 
-        If sss <> "" Then
+        If filePath <> "" Then
             Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
             Dim row As String()
             Dim fieldData As String
 
-            MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+            MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
             If RadioButton15.Checked Then
                 MyReader.Delimiters = New String() {","}
             ElseIf RadioButton17.Checked Then
@@ -428,7 +427,7 @@ EventHandler:
     ''' <summary>
     ''' Fills X, Y from the last chosen file, two fields per grid row.
     ''' </summary>
-    Sub ok2()
+    Sub FillXY()
 
         Dim count As Integer
 
@@ -436,14 +435,14 @@ EventHandler:
 
         count = 1
 
-        totalcount = 0 + DataGridView1.RowCount
+        totalcount = DataGridView1.RowCount
 
-        If sss <> "" Then
+        If filePath <> "" Then
             Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
             Dim row As String()
             Dim fieldData As String
 
-            MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+            MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
             If RadioButton15.Checked Then
                 MyReader.Delimiters = New String() {","}
             ElseIf RadioButton17.Checked Then
@@ -481,7 +480,7 @@ EventHandler:
     ''' <summary>
     ''' Fills X, Y, Z from the last chosen file, three fields per grid row.
     ''' </summary>
-    Sub ok3()
+    Sub FillXYZ()
 
         Dim count As Integer
         Dim totalcount As Integer
@@ -490,15 +489,15 @@ EventHandler:
         count = 1
 
 
-        totalcount = 0 + DataGridView1.RowCount
+        totalcount = DataGridView1.RowCount
 
 
-        If sss <> "" Then
+        If filePath <> "" Then
             Dim MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser
             Dim row As String()
             Dim fieldData As String
 
-            MyReader = My.Computer.FileSystem.OpenTextFieldParser(sss)
+            MyReader = My.Computer.FileSystem.OpenTextFieldParser(filePath)
             If RadioButton15.Checked Then
                 MyReader.Delimiters = New String() {","}
             ElseIf RadioButton17.Checked Then
