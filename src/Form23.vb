@@ -1,9 +1,9 @@
 ''' <summary>
-''' The AutoCAD colour palette. Form7_Load writes its rows; row r is AutoCAD colour r + 1. ik says
-''' whose colour is picked: 1 points, 2 point names, 3 heights.
+''' The AutoCAD colour palette. Form7_Load writes its rows; row r is AutoCAD colour r + 1.
+''' ColourTarget says whose colour is picked: 1 points, 2 point names, 3 heights.
 ''' </summary>
 Public Class Form23
-    Public ik As Integer
+    Public ColourTarget As Integer
 
     ''' <summary>
     ''' Each row is painted in the colour that its red, green and blue cells give.
@@ -17,13 +17,13 @@ Public Class Form23
 
     Private Sub cl_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles cl.CellClick
         If e.RowIndex < 0 Then Exit Sub
-        If ik = 1 Then
+        If ColourTarget = 1 Then
             cl1 = e.RowIndex + 1
             byl1 = False
-        ElseIf ik = 2 Then
+        ElseIf ColourTarget = 2 Then
             cl2 = e.RowIndex + 1
             byl2 = False
-        ElseIf ik = 3 Then
+        ElseIf ColourTarget = 3 Then
             cl3 = e.RowIndex + 1
             byl3 = False
         End If
@@ -34,11 +34,11 @@ Public Class Form23
     ''' ByLayer: Button3_Click then leaves the colour to the layer.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        If ik = 1 Then
+        If ColourTarget = 1 Then
             byl1 = True
-        ElseIf ik = 2 Then
+        ElseIf ColourTarget = 2 Then
             byl2 = True
-        ElseIf ik = 3 Then
+        ElseIf ColourTarget = 3 Then
             byl3 = True
         End If
         Hide()

@@ -42,11 +42,11 @@ Partial Public Class Form7
         ' Any error in the late-bound calls jumps to the end, leaving the grid and list filled
         ' only as far as they got.
         On Error GoTo EventHandler
-        Dim Id, CurrentDoc, AllLayers As Object
+        Dim AutoCAD, CurrentDoc, AllLayers As Object
         Dim i As Object
-        Id = StartAutoCADSession()
-        Id.Visible = True
-        CurrentDoc = Id.Activedocument
+        AutoCAD = StartAutoCADSession()
+        AutoCAD.Visible = True
+        CurrentDoc = AutoCAD.Activedocument
         AllLayers = CurrentDoc.Layers
         ' Setting RowCount to 1 first drops rows from an earlier call before resizing to the layer
         ' count plus two.

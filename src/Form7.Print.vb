@@ -263,21 +263,19 @@ Partial Public Class Form7
         If msg = MsgBoxResult.Yes Then
             ' Only DataGridView1 is cleared. The rows in DataGridView2 stay.
             DataGridView1.Rows.Clear()
-        Else
-            Dim i As Integer = 1
         End If
     End Sub
 
     Private Sub Button6_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.MouseHover
-        Static msg As New ToolTip
-        msg.SetToolTip(Button6, "Διαγραφή Σημείων")
+        Static oToolTip As New ToolTip
+        oToolTip.SetToolTip(Button6, "Διαγραφή Σημείων")
     End Sub
 
     Private Sub Button7_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
 
-        ' ik is set before Show, so Form23 sees 3 when it opens. Button11 and Button10 pass 1 and
-        ' 2.
-        Form23.ik = 3
+        ' ColourTarget is set before Show, so Form23 sees 3 when it opens. Button11 and Button10
+        ' pass 1 and 2.
+        Form23.ColourTarget = 3
         Form23.Show()
 
     End Sub
@@ -309,12 +307,12 @@ Partial Public Class Form7
     End Sub
 
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        Form23.ik = 1
+        Form23.ColourTarget = 1
         Form23.Show()
     End Sub
 
     Private Sub Button10_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
-        Form23.ik = 2
+        Form23.ColourTarget = 2
         Form23.Show()
     End Sub
 End Class
